@@ -57,19 +57,19 @@ Friend Class MainMDIForm
         Me.Show()
 		Call DrvData.InitDriveData()
 		Call CblData.InitCableData()
-        Call GLOBAL.InitBranchesData()
+        Call [GLOBAL].InitBranchesData()
 		Call Cmath.InitComplex()
-		Call GLOBAL.InitBroadBand()
+		Call [GLOBAL].InitBroadBand()
         ' Cleared after the Init calls, so anything they marked as changed is discarded, and the
         ' closing handler saves only later edits.
-        GLOBAL.DataIsDirty = 0
-		GLOBAL.CRLF = Chr(13) & Chr(10)
-		GLOBAL.sProgDir = VB6.GetPath
+        [GLOBAL].DataIsDirty = 0
+		[GLOBAL].CRLF = Chr(13) & Chr(10)
+		[GLOBAL].sProgDir = VB6.GetPath
 		
 		' Set before AboutForm is shown at the end of Load.
-		GLOBAL.VersionString = String.Format("Version {0}", My.Application.Info.Version.ToString)
+		[GLOBAL].VersionString = String.Format("Version {0}", My.Application.Info.Version.ToString)
 		
-		GLOBAL.Disclaimer = _
+		[GLOBAL].Disclaimer = _
         "HarmCalc Software is intended to provide general estimates for comparing systems that include Zallanex Electric AC drives against IEEE Std 519 guidelines. The software analyzes system harmonic characteristics based on simplified models and approximations of physical devices, which by their nature are limited in accuracy. Therefore its estimates should always be verified by on-site testing and measurement. If greater accuracy is required, use other methods such as an on-site harmonic evaluation, or a formal harmonic analysis that accounts for additional factors such as transient effects or potential resonance with power factor correction capacitors." & vbCrLf & vbCrLf & _
 		"Zallanex Electric assumes no liability for any injury or for any direct or indirect losses arising from the use of this software or of any data contained herein." & vbCrLf & vbCrLf & _
         "Copyright © 1998, 2003, 2006, 2012, 2013, 2016, 2017 Zallanex Electric USA" & vbCrLf & _
@@ -85,9 +85,9 @@ Friend Class MainMDIForm
     ''' </summary>
     Private Sub MainMDIForm_Closing(ByVal eventSender As System.Object, ByVal eventArgs As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
         Dim Cancel As Short = eventArgs.Cancel
-        If (GLOBAL.DataIsDirty) Then
-            Call GLOBAL.QSaveFile(GLOBAL.Gbl_Filename, -1)
-            GLOBAL.DataIsDirty = FALSE
+        If ([GLOBAL].DataIsDirty) Then
+            Call [GLOBAL].QSaveFile([GLOBAL].Gbl_Filename, -1)
+            [GLOBAL].DataIsDirty = FALSE
         End If
         eventArgs.Cancel = Cancel
     End Sub
