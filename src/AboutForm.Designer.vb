@@ -50,6 +50,7 @@ Partial Class AboutForm
 		Me.TXT_Disclaimer.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
 		Me.TXT_Disclaimer.Size = New System.Drawing.Size(432, 112)
 		Me.TXT_Disclaimer.TabIndex = 2
+		Me.TXT_Disclaimer.TabStop = False
 		'
 		'CMD_OK
 		'
@@ -75,6 +76,7 @@ Partial Class AboutForm
 		Me.ShowInTaskbar = False
 		Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
 		Me.Text = "About HarmCalc"
+		Me.TopMost = True
 		Me.ResumeLayout(False)
 		Me.PerformLayout()
 	End Sub

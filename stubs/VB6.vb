@@ -171,8 +171,9 @@ Namespace Microsoft.VisualBasic.Compatibility.VB6
 
         Public Overrides Sub SetIndex(ByVal Item As MenuItem, ByVal Index As Short)
             If Not Indices.ContainsKey(Item) Then
-                AddHandler Item.Click, Sub(sender, e) RaiseEvent Click(sender, e)
-                AddHandler Item.Popup, Sub(sender, e) RaiseEvent Popup(sender, e)
+                ' The registered item is the sender, also when the click comes from a copy of it in a merged MDI menu.
+                AddHandler Item.Click, Sub(sender, e) RaiseEvent Click(Item, e)
+                AddHandler Item.Popup, Sub(sender, e) RaiseEvent Popup(Item, e)
             End If
             MyBase.SetIndex(Item, Index)
         End Sub
