@@ -168,14 +168,15 @@ Partial Friend Class DriveEntry
 			NumBranches = NumBranches - 1
 			HarmDriveDeleted = -1
 		End If
-		' Hidden, not closed, so the form instance and its fields are kept for the caller.
-		Me.Hide()
+		' Closing a modal dialog keeps the form instance and its fields for the caller (Mono leaves the
+		' drive list disabled after Hide ends a nested modal dialog).
+		Me.Close()
 	End Sub
 
 	Private Sub PB_Done_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles PB_Done.Click
 		' With HarmDriveIsValid at 0, Done hides the dialog without saving anything.
 		If HarmDriveIsValid = 0 Then
-			Me.Hide()
+			Me.Close()
 		Else
 			'----------------------------------------------------------------------------------
 			'   Closes Dialog and sets parameters - 
@@ -183,7 +184,7 @@ Partial Friend Class DriveEntry
 			HarmDriveIsValid = -1
 			' Hide raises VisibleChanged, which runs Check_Drives before any of the fields below
 			' are written.
-			Me.Hide()
+			Me.Close()
 			[GLOBAL].HarmDriveSpec.DriveType = Support.GetItemString(CB_Type, CB_Type.SelectedIndex)
 			[GLOBAL].HarmDriveSpec.DriveHP = VB.Val(Support.GetItemString(CB_HP, CB_HP.SelectedIndex))
 			[GLOBAL].HarmDriveSpec.DriveBrake = VB.Val(E_BrakeHP.Text)
