@@ -363,6 +363,8 @@ Friend Class DoHarm
         PageCount = 0
         PageMax = 2
 
+        ' Mono's print preview leaves its preview controller on the document: print to the printer.
+        Printer.PrintController = New StandardPrintController
         Printer.Print()
     End Sub
 	
