@@ -197,7 +197,8 @@ badfile:
         fh = FreeFile()
         FileOpen(fh, fname, OpenMode.Binary)
 
-        efname = fname
+        ' The bare file name also where paths use "/" (Mono).
+        efname = System.IO.Path.GetFileName(fname)
         ' Drops everything through each backslash, leaving the bare file name.
         While InStr(1, efname, "\") <> 0
             efname = Right(efname, Len(efname) - InStr(1, efname, "\"))
