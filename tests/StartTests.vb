@@ -18,4 +18,22 @@ Public Class StartTests
         Assert.Equal(1.0, [GLOBAL].BroadBandAttenuation(1))
     End Sub
 
+    <Fact>
+    Public Sub HelpAboutShowsTheVersionAndTheDisclaimer()
+        Dim Menu As MenuItem = Nothing
+        OnUi(Sub()
+                 Menu = MainForm.DefInstance._HelpSelect_6
+                 AboutForm.DefInstance.Close() ' the one the start shows
+             End Sub)
+        Assert.Equal({"About HarmCalc"}, Answering("OK", Sub() Menu.PerformClick()))
+        OnUi(Sub()
+                 Dim About As AboutForm = AboutForm.DefInstance
+                 About.Show()
+                 Assert.Equal("Version 4.5.0.0", About.LBL_Version.Text)
+                 Assert.StartsWith("HarmCalc Software is intended", About.TXT_Disclaimer.Text)
+                 About.CMD_OK.PerformClick()
+                 Assert.True(About.IsDisposed)
+             End Sub)
+    End Sub
+
 End Class
