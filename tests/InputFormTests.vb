@@ -17,6 +17,7 @@ Public Class InputFormTests
                  Form.Txt_PriVolts.Text = "13800"
                  Assert.Equal("62.76", Form.TXT_LoadAmps.Text)
                  Assert.Equal("1804.27", Form.TXT_SecAmp.Text)
+                 CallPrivate(Form, "Image2_Click", Form.Image2, EventArgs.Empty) ' the source picture: generator
                  Form.PB_Quit.PerformClick()
 
                  With [GLOBAL].HarmData.SysData
@@ -25,7 +26,7 @@ Public Class InputFormTests
                      Assert.Equal(13800.0F, .fPriVolts)
                      Assert.Equal(480.0F, .SysVolt)
                      Assert.Equal(460.0F, .MotorVolt)
-                     Assert.Equal(0, .bUseGenerator)
+                     Assert.Equal(-1, .bUseGenerator)
                  End With
                  Assert.NotEqual(0, [GLOBAL].DataIsDirty)
              End Sub)
