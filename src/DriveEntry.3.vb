@@ -174,7 +174,7 @@ Partial Friend Class DriveEntry
 	End Sub
 
 	Private Sub PB_Done_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles PB_Done.Click
-		' With HarmDriveIsValid at 0, Done hides the dialog without saving anything.
+		' With HarmDriveIsValid at 0, Done closes the dialog without saving anything.
 		If HarmDriveIsValid = 0 Then
 			Me.Close()
 		Else
@@ -182,8 +182,8 @@ Partial Friend Class DriveEntry
 			'   Closes Dialog and sets parameters - 
 			'----------------------------------------------------------------------------------
 			HarmDriveIsValid = -1
-			' Hide raises VisibleChanged, which runs Check_Drives before any of the fields below
-			' are written.
+			' Close hides the dialog, raising VisibleChanged (Check_Drives), before the fields below are
+			' written.
 			Me.Close()
 			[GLOBAL].HarmDriveSpec.DriveType = Support.GetItemString(CB_Type, CB_Type.SelectedIndex)
 			[GLOBAL].HarmDriveSpec.DriveHP = VB.Val(Support.GetItemString(CB_HP, CB_HP.SelectedIndex))

@@ -3,19 +3,14 @@
 Namespace System.Data.OleDb
 
     Public Class OleDbConnection
-        Implements IDisposable
+        Private ReadOnly m_ConnectionString As String
 
-        Public Property ConnectionString As String
-
-        Public Sub New(ByVal connectionString As String)
-            Me.ConnectionString = connectionString
+        Public Sub New(ByVal ConnectionString As String)
+            m_ConnectionString = ConnectionString
         End Sub
 
+        ' Nothing is opened, so there is nothing to close.
         Public Sub Close()
-        End Sub
-
-        Public Sub Dispose() Implements IDisposable.Dispose
-            Close()
         End Sub
     End Class
 
