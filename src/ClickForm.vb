@@ -229,8 +229,10 @@ Partial Friend Class ClickForm
         WriteLinearLoadValue()
         Check_Drives()
         ' LoadMotorVoltage runs last. It clears CB_Volts, refills it from the 60 Hz or 50 Hz list
-        ' and selects 480 or 400, so the list and text set earlier in this method do not survive.
+        ' and selects 480 or 400; the job's own voltage is then selected where the list holds it.
         LoadMotorVoltage()
+        N = CB_Volts.FindStringExact(VB6.Format(HarmTemp.SysData.SysVolt, "0") & IIf(CB_FREQ.SelectedIndex = 0, " (" & VB6.Format(HarmTemp.SysData.MotorVolt, "0") & ")", ""))
+        If N >= 0 Then CB_Volts.SelectedIndex = N
 
     End Sub
 
@@ -1573,8 +1575,9 @@ L0:
         ' linear load will be removed later.
 
         HarmTemp.SysData.TransKVA = CSng(Val(Txt_kva.Text))
-        ' The kVA and source choice are copied into HarmTemp before the dialog, so HarmTemp
-        ' matches the screen while the dialog is open.
+        HarmTemp.SysData.fGenkW = CSng(Val(Txt_GenkW.Text))
+        ' The kVA, generator kW and source choice are copied into HarmTemp before the dialog, so
+        ' HarmTemp matches the screen while the dialog is open.
         If Line_Normal.Visible Then
             HarmTemp.SysData.bUseGenerator = 0
         Else

@@ -176,33 +176,33 @@ Friend Class JobInfo
         ' A field that holds DBNull is skipped and its box stays empty. OKBut_Click will then see
         ' the empty text as different and write it over the DBNull value.
         If Not IsDBNull(CurJob.JobName) Then
-            E_JobName.Text = CurJob.JobName.Trim()
+            E_JobName.Text = Trim(CurJob.JobName)
         End If
         If Not IsDBNull(CurJob.Location) Then
-            E_Location.Text = CurJob.Location.Trim()
+            E_Location.Text = Trim(CurJob.Location)
         End If
         If Not IsDBNull(CurJob.FieldRep) Then
-            E_FldRep.Text = CurJob.FieldRep.Trim()
+            E_FldRep.Text = Trim(CurJob.FieldRep)
         End If
         If Not IsDBNull(CurJob.FieldOffice) Then
-            E_FldOffice.Text = CurJob.FieldOffice.Trim()
+            E_FldOffice.Text = Trim(CurJob.FieldOffice)
         End If
         If Not IsDBNull(CurJob.PreparedBy) Then
-            E_PREPARED.Text = CurJob.PreparedBy.Trim()
+            E_PREPARED.Text = Trim(CurJob.PreparedBy)
         End If
-        ' The customer fields have no DBNull check, so each one must already hold a string before
-        ' the form loads.
-        E_CustName.Text = CurJob.Customer.Name.Trim()
-        E_Address1.Text = CurJob.Customer.Addr1.Trim()
-        E_Address2.Text = CurJob.Customer.Addr2.Trim()
-        E_City.Text = CurJob.Customer.City.Trim()
+        ' The customer fields have no DBNull check. Trim() takes Nothing, which FileGet reads back
+        ' for an empty field.
+        E_CustName.Text = Trim(CurJob.Customer.Name)
+        E_Address1.Text = Trim(CurJob.Customer.Addr1)
+        E_Address2.Text = Trim(CurJob.Customer.Addr2)
+        E_City.Text = Trim(CurJob.Customer.City)
         ' State is not trimmed, unlike the other fields, so it round-trips unchanged and only a
         ' real edit marks it dirty.
         E_State.Text = CurJob.Customer.State
-        E_Zip.Text = CurJob.Customer.Zip.Trim()
-        E_Contact.Text = CurJob.Customer.Contact.Trim()
-        E_Phone.Text = CurJob.Customer.PhoneNum.Trim()
-        E_FAX.Text = CurJob.Customer.FaxNum.Trim()
+        E_Zip.Text = Trim(CurJob.Customer.Zip)
+        E_Contact.Text = Trim(CurJob.Customer.Contact)
+        E_Phone.Text = Trim(CurJob.Customer.PhoneNum)
+        E_FAX.Text = Trim(CurJob.Customer.FaxNum)
     End Sub
 
     Private Sub JobInfo_MouseMove(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles MyBase.MouseMove

@@ -1,5 +1,6 @@
 ' Jobs 7 to 9: the input form's system data, the linear load dialog and the job information form.
 Public Class InputFormTests
+    Private ReadOnly JobFile As String = System.IO.Path.Combine(System.IO.Path.GetTempPath(), "harmcalc-input.job")
 
     ' A new job on a fresh input form, as New does.
     Private Function NewInputForm() As ClickForm
@@ -75,6 +76,29 @@ Public Class InputFormTests
     End Sub
 
     <Fact>
+    Public Sub ReopenedJobKeepsItsDriveVoltage()
+        OnUi(Sub()
+                 [GLOBAL].InitCaseVariables()
+                 [GLOBAL].HarmData.SysData.SysVolt = 208
+                 [GLOBAL].HarmData.SysData.MotorVolt = 200
+                 Fiomod.SaveData(JobFile)
+                 [GLOBAL].InitCaseVariables()
+                 Fiomod.LoadData(JobFile)
+                 ClickForm.DefInstance.Close()
+                 Dim Form As ClickForm = ClickForm.DefInstance
+                 Assert.Equal("208 (200)", Form.CB_Volts.Text)
+                 Assert.Equal("2775.80", Form.TXT_SecAmp.Text)
+
+                 [GLOBAL].HarmData.SysData.SysFreq = 50
+                 [GLOBAL].HarmData.SysData.SysVolt = 415
+                 Form.Close()
+                 Assert.Equal("415", ClickForm.DefInstance.CB_Volts.Text)
+                 ClickForm.DefInstance.CB_FREQ.SelectedIndex = 0
+                 Assert.Equal("480 (460)", ClickForm.DefInstance.CB_Volts.Text)
+             End Sub)
+    End Sub
+
+    <Fact>
     Public Sub OutOfRangeEntryGetsTheMessageAndTheDefault()
         Dim Form As ClickForm = Nothing
         OnUi(Sub() Form = NewInputForm())
@@ -126,6 +150,20 @@ Public Class InputFormTests
     End Sub
 
     <Fact>
+    Public Sub LinearLoadSuggestionFollowsTheGeneratorKwOnTheForm()
+        Dim Form As ClickForm = Nothing
+        OnUi(Sub()
+                 Form = NewInputForm()
+                 Form.Txt_GenkW.Text = "500"
+                 CallPrivate(Form, "Image2_Click", Form.Image2, EventArgs.Empty) ' the generator
+                 AddHandler LinearLoadDlg.DefInstance.Shown, Sub() LinearLoadDlg.DefInstance.PB_FullLoad.PerformClick()
+             End Sub)
+        Answering("OK", Sub() Form.btnLinearLoad.PerformClick())
+        ' 80 % of 500 kW times the PF 0.8, in hp
+        OnUi(Sub() Assert.Equal("429.0 Hp @ 0.80 PF Lag", Form.LBL_LinearLoad.Text))
+    End Sub
+
+    <Fact>
     Public Sub LinearLoadPowerFactorOutsideOneIsRefused()
         Dim Dialog As LinearLoadDlg = Nothing
         OnUi(Sub()
@@ -164,6 +202,22 @@ Public Class InputFormTests
                  Assert.Equal("Acme", [GLOBAL].CurJob.Customer.Name)
                  Assert.Equal("555-0100", [GLOBAL].CurJob.Customer.PhoneNum)
                  Assert.NotEqual(0, [GLOBAL].DataIsDirty)
+             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ReopenedJobWithEmptyFieldsShowsItsInformation()
+        OnUi(Sub()
+                 NewInputForm()
+                 [GLOBAL].CurJob.JobName = "Plant A"
+                 Fiomod.SaveData(JobFile)
+                 [GLOBAL].InitCaseVariables()
+                 Fiomod.LoadData(JobFile)
+                 Dim Info As JobInfo = JobInfo.DefInstance
+                 Assert.Equal("Plant A", Info.E_JobName.Text)
+                 Assert.Equal("", Info.E_FldRep.Text)
+                 Assert.Equal("", Info.E_FAX.Text)
+                 Info.CancelBut.PerformClick()
              End Sub)
     End Sub
 
