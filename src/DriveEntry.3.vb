@@ -167,6 +167,7 @@ Partial Friend Class DriveEntry
 			End With
 			NumBranches = NumBranches - 1
 			HarmDriveDeleted = -1
+			HarmDriveIsValid = 0
 		End If
 		' Closing a modal dialog keeps the form instance and its fields for the caller (Mono leaves the
 		' drive list disabled after Hide ends a nested modal dialog).
@@ -203,9 +204,8 @@ Partial Friend Class DriveEntry
 				[GLOBAL].HarmDriveSpec.LineReactorExt = VB.Val(TB_LR.Text) * (1.0E-06)
 			End If
 
-			' Ldc is written again here from TB_DLR, so the table value set above does not survive
-			' this method.
-			[GLOBAL].HarmDriveSpec.Ldc = VB.Val(TB_DLR.Text) * (1.0E-06)
+			' The external DC link choke from TB_DLR goes to LdcExt; Ldc keeps the table value.
+			[GLOBAL].HarmDriveSpec.LdcExt = VB.Val(TB_DLR.Text) * (1.0E-06)
 			[GLOBAL].HarmDriveSpec.Power = DrivePower(CB_HP.SelectedIndex)
 
 			[GLOBAL].HarmDriveSpec.NumPulses = VB.Val(Support.GetItemString(CB_Pulse, CB_Pulse.SelectedIndex))
@@ -464,6 +464,8 @@ Partial Friend Class DriveEntry
     Private Sub DriveEntry_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.VisibleChanged
 
         ClickForm.DefInstance.Check_Drives()
+        ' A dialog shown again gets no Activated under Mono after a message box: the lists are filled here too.
+        If Me.Visible Then DriveEntry_Activated(sender, e)
 
     End Sub
 

@@ -53,6 +53,8 @@ Partial Class DriveEntry
 
         ' Get Line reactor value
         ' Calculate total line reactor value
+        ' The designer and the fill on Activated set the box before it shows LineReactorExt: no write back then.
+        If bInInit Or IsInitializing Then Exit Sub
 
         Dim bEnter As Boolean = bEnterData
         If bEnter = True Then
@@ -66,12 +68,12 @@ Partial Class DriveEntry
             ' in CB_HP.
             dLRInMicroHenry = GetLFrom_Z(Val(TB_LR.Text)) * 1000000
             ' HarmDriveSpec holds henries, while the form works in µH.
-            HarmDriveSpec.LineReactor = dLRInMicroHenry / 1000000
+            HarmDriveSpec.LineReactorExt = dLRInMicroHenry / 1000000
 
             lbl_Total_LR.Text = CalculateTotalReactor()
         Else
             dLRInMicroHenry = Val(TB_LR.Text)
-            HarmDriveSpec.LineReactor = dLRInMicroHenry / 1000000
+            HarmDriveSpec.LineReactorExt = dLRInMicroHenry / 1000000
             lbl_Total_LR.Text = CalculateTotalReactor()
         End If
 

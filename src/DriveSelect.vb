@@ -34,6 +34,7 @@ Friend Class DriveSelect
         ' dialog, but NumBranches only grows if the entry is accepted.
         HarmThisDrive = NumBranches + 1
         'set to next location in BrnList, which will be branch ... and add branch
+        HarmDriveSpec = New DriveRecord
         HarmDriveSpec.DriveHP = -1
         HarmDriveSpec.DriveType = ""
         HarmDriveSpec.NumPulses = 6

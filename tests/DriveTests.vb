@@ -34,6 +34,11 @@ Public Class DriveTests
                  Entry.TB_LR.Text = "3"
                  Entry.E_CABLENGTH.Text = "200"
                  Dim ExpectedL As Double = CallPrivate(Entry, "GetLFrom_Z", 3.0)
+                 ' The reactor box is the external reactor; the built-in ones stay the catalogue's.
+                 Assert.Equal(ExpectedL, [GLOBAL].HarmDriveSpec.LineReactorExt, 9)
+                 Assert.Equal(Val(Entry.lbl_BuiltIn_LR.Text) / 1000000.0, [GLOBAL].HarmDriveSpec.LineReactor, 9)
+                 Dim BuiltInDcl As Double = Val(Entry.lbl_BuiltIn_DCL.Text) / 1000000.0
+                 Assert.True(BuiltInDcl > 0)
                  ' The total adds the drive's built-in DC link choke to the 3 % reactor.
                  Dim Total As Double = Val(Entry.lbl_Total_LRZ.Text)
                  Assert.True(Total > 3)
@@ -49,6 +54,7 @@ Public Class DriveTests
                      Assert.Equal(6, .NumPulses)
                      Assert.Equal(-1, .HasLineReactorExt)
                      Assert.Equal(ExpectedL, .LineReactorExt, 9)
+                     Assert.Equal(BuiltInDcl, .Ldc, 9)
                      Assert.Equal(Total, .DriveReactor, 3)
                      Assert.Equal(200.0F, .DriveCable.Length)
                  End With
@@ -105,6 +111,80 @@ Public Class DriveTests
                  Entry.lbl_BuiltIn_DCL.Text = "0"
                  Assert.Equal("230.000", CallPrivate(Entry, "CalculateTotalReactor"))
                  Entry.PB_CANCEL.PerformClick()
+             End Sub)
+    End Sub
+
+    ' An ATV61 100 hp with a 3 %Z reactor, entered in the dialog and stored in branch 1; the drive list shows it.
+    Private Function ListWithAReactorDrive() As DriveSelect
+        Dim Entry As DriveEntry = NewDriveEntry(60, 480, 460)
+        Choose(Entry.CB_Type, "ATV61")
+        Choose(Entry.CB_HP, "100.00")
+        Entry.RB_LineReactor.Checked = True
+        Entry.TB_LR.Text = "3"
+        Entry.PB_Done.PerformClick()
+        [GLOBAL].BrnList(1).DriveData = [GLOBAL].HarmDriveSpec
+        [GLOBAL].NumBranches = 1
+        Dim List As DriveSelect = DriveSelect.DefInstance
+        List.Show()
+        List.List1.SelectedIndex = 0
+        Return List
+    End Function
+
+    <Fact>
+    Public Sub EditAndDoneWithNoChangeKeepTheDrive()
+        Dim List As DriveSelect = Nothing
+        Dim Before As [GLOBAL].DriveRecord
+        OnUi(Sub()
+                 List = ListWithAReactorDrive()
+                 Before = [GLOBAL].BrnList(1).DriveData
+             End Sub)
+        Answering("Done", Sub() List.PB_Edit.PerformClick())
+        OnUi(Sub()
+                 With [GLOBAL].BrnList(1).DriveData
+                     Assert.Equal(Before.Ldc, .Ldc)
+                     Assert.Equal(Before.LineReactor, .LineReactor)
+                     Assert.Equal(Before.LineReactorExt, .LineReactorExt, 9)
+                     Assert.Equal(Before.DriveReactor, .DriveReactor, 3)
+                 End With
+                 List.Close()
+             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub DeleteInTheDialogRemovesThatDriveAndKeepsTheNext()
+        Dim List As DriveSelect = Nothing
+        OnUi(Sub()
+                 List = ListWithAReactorDrive()
+                 [GLOBAL].BrnList(2).DriveData = [GLOBAL].BrnList(1).DriveData
+                 [GLOBAL].BrnList(2).DriveData.DriveType = "ATV212"
+                 [GLOBAL].NumBranches = 2
+                 ' Delete as soon as the dialog for drive 1 shows.
+                 AddHandler DriveEntry.DefInstance.VisibleChanged,
+                     Sub()
+                         If DriveEntry.DefInstance.Visible AndAlso [GLOBAL].NumBranches = 2 Then List.BeginInvoke(Sub() DriveEntry.DefInstance.PB_Delete.PerformClick())
+                     End Sub
+             End Sub)
+        Assert.Equal({"Delete Drive?"}, Answering("Yes", Sub() List.PB_Edit.PerformClick()))
+        OnUi(Sub()
+                 Assert.Equal(1, [GLOBAL].NumBranches)
+                 Assert.Equal("ATV212", [GLOBAL].BrnList(1).DriveData.DriveType)
+                 Assert.StartsWith("  1: ATV212", List.List1.Items(0))
+                 List.Close()
+             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub AddAfterADriveWithAReactorGivesADriveWithNone()
+        Dim List As DriveSelect = Nothing
+        OnUi(Sub() List = ListWithAReactorDrive())
+        Answering("Done", Sub() List.PB_Add.PerformClick())
+        OnUi(Sub()
+                 Assert.Equal(2, [GLOBAL].NumBranches)
+                 Assert.NotEqual("", [GLOBAL].BrnList(2).DriveData.DriveType)
+                 Assert.Equal(0, [GLOBAL].BrnList(2).DriveData.HasLineReactorExt)
+                 Assert.Equal(0.0, [GLOBAL].BrnList(2).DriveData.LineReactorExt)
+                 Assert.DoesNotContain("xLR", List.List1.Items(1))
+                 List.Close()
              End Sub)
     End Sub
 

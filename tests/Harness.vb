@@ -48,13 +48,13 @@ Module Harness
         OnUi(Sub()
                  Dim Clock As New System.Windows.Forms.Timer With {.Interval = 200}
                  AddHandler Clock.Tick, Sub()
-                                            For Each F As Form In New List(Of Form)(Application.OpenForms.Cast(Of Form)())
-                                                If F.Modal AndAlso F.Visible Then
-                                                    Seen.Add(F.Text)
-                                                    Dim B As Button = FindButton(F, Answer)
-                                                    If B IsNot Nothing Then B.PerformClick() Else F.Close()
-                                                End If
-                                            Next
+                                            ' Only the top modal window: a message box over a dialog is answered first.
+                                            Dim F As Form = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(W) W.Modal AndAlso W.Visible)
+                                            If F IsNot Nothing Then
+                                                Seen.Add(F.Text)
+                                                Dim B As Button = FindButton(F, Answer)
+                                                If B IsNot Nothing Then B.PerformClick() Else F.Close()
+                                            End If
                                         End Sub
                  Clock.Start()
                  Try
