@@ -293,7 +293,8 @@ Friend Class DoHarm
     End Sub
 	
     Public Sub MI_PrintSetup_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MI_PrintSetup.Click
-
+        PageSetupDialog1.PageSettings = Printer.DefaultPageSettings
+        PageSetupDialog1.ShowDialog()
     End Sub
 
     Public Sub MNUCopy_Popup(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MNUCOPY.Popup
@@ -401,6 +402,9 @@ Friend Class DoHarm
     ''' and the preview button both do this.
     ''' </summary>
     Private Sub Printer_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles Printer.PrintPage
+        ' Mono's printer Graphics takes a unit as a point; the margins and tabs are in hundredths of an
+        ' inch (its preview draws right).
+        If Type.GetType("Mono.Runtime") IsNot Nothing AndAlso Not Printer.PrintController.IsPreview Then e.Graphics.ScaleTransform(0.72F, 0.72F)
         PageCount = PageCount + 1
         Select Case PageCount
             Case 1
@@ -544,7 +548,7 @@ Friend Class DoHarm
                 xPos = xLoc
             End If
             e.DrawString(word, pform, Brushes.Black, xPos, yPos)
-            xPos = xPos + e.MeasureString(word, pform).Width
+            xPos = xPos + e.MeasureString(word, pform).Width + spcSize
         Next
     End Sub
 

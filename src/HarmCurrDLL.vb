@@ -144,8 +144,6 @@ Module HarmCurrDLL
         Next i
         If buseLinearLoad Then
             pCurr(1) = CabsFunc(comCur)
-        
-            TotalCurr(1) = comCur
         End If
         pVolt1(0) = 0
 

@@ -80,7 +80,7 @@ Module HarmMod
             ' list.
             If BrnList(I).DriveData.DriveType <> "" Then
                 Print(fh, "!   " & Str(I) & ". ")
-                Print(fh, Trim(BrnList(I).DriveData.DriveType))
+                Print(fh, Trim(BrnList(I).DriveData.DriveType) & " ")
                 tstr = VB6.Format(BrnList(I).DriveData.DriveHP, "0.0")
                 If EuroDrive Then
                     tstr = tstr & " kW"

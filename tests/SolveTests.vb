@@ -1,5 +1,6 @@
 ' Jobs 12 to 17: the solution, the report window, copy, print and the three exports.
 Imports System.IO
+Imports System.Diagnostics
 
 Public Class SolveTests
 
@@ -174,18 +175,65 @@ Public Class SolveTests
     End Sub
 
     <Fact>
+    Public Sub PrintedReportHoldsEveryColumnAndHarmonicWithWordsApart()
+        Dim Report As DoHarm = Nothing
+        OnUi(Sub()
+                 Solve(NewJob(2, 10))
+                 Report = DoHarm.DefInstance
+             End Sub)
+        ' The PDF printer of stubs/setup-printer.sh writes each job to ~/PDF.
+        Dim Out As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.Personal), "PDF")
+        Dim Before As String() = If(Directory.Exists(Out), Directory.GetFiles(Out), New String() {})
+        ' Print Setup opens the page setup dialog; Print shows the print and page setup dialogs.
+        Assert.Single(Answering("OK", Sub() Report.MI_PrintSetup.PerformClick()))
+        Assert.Equal(2, Answering("OK", Sub() Report.MI_Print.PerformClick()).Count)
+        OnUi(Sub()
+                 ' Words drawn one after another keep a space between them.
+                 Dim G As System.Drawing.Graphics = System.Drawing.Graphics.FromImage(New System.Drawing.Bitmap(100, 100))
+                 CallPrivate(Report, "PrintLeftPos", "IEEE Std", CShort(0), G, "")
+                 Dim XPos As Single = Report.GetType().GetField("xPos", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(Report)
+                 Assert.True(XPos >= G.MeasureString("IEEE Std", New System.Drawing.Font("Arial", 9)).Width)
+                 Report.Close()
+             End Sub)
+        Dim Pdf As String = Nothing
+        For Wait As Integer = 1 To 60
+            Threading.Thread.Sleep(500)
+            Pdf = If(Directory.Exists(Out), Directory.GetFiles(Out).Except(Before).FirstOrDefault(), Nothing)
+            If Pdf IsNot Nothing AndAlso Wait > 4 Then Exit For
+        Next
+        Assert.NotNull(Pdf)
+        ' Ghostscript (beside cups-pdf) gives the text that lies on the pages.
+        Dim Gs As Process = Process.Start(New ProcessStartInfo("gs", "-q -sDEVICE=txtwrite -o - """ & Pdf & """") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Dim Text As String = Gs.StandardOutput.ReadToEnd()
+        Gs.WaitForExit()
+        Assert.Contains("Harmonic Distortion Analysis Report, Page 1 of 2", Text)
+        Assert.Contains("Harmonic Distortion Analysis Report, Page 2 of 2", Text)
+        Assert.Matches("\n\s*49\s", Text)
+    End Sub
+
+    <Fact>
     Public Sub ExportsWriteTheirFiles()
         Dim Dir As String = Path.GetTempPath()
+        Dim ReportH1, DrivesH1 As Double
         OnUi(Sub()
-                 Solve(NewJob(1))
+                 Dim Form As ClickForm = NewJob(1)
+                 ' With a 200 hp linear load: the report's h1 holds it, the drive models do not.
+                 [GLOBAL].HarmTemp.SysData.LinearLoadValue = 200
+                 [GLOBAL].HarmData.SysData.LinearLoadValue = 200
+                 ReportH1 = Solve(Form)(1)
+                 DrivesH1 = Math.Sqrt(HarmCurrDLL.TotalCurr(1).Re ^ 2 + HarmCurrDLL.TotalCurr(1).im ^ 2)
+                 Assert.True(ReportH1 > DrivesH1 + 100)
                  HarmMod.WriteSuperHarminFile(Path.Combine(Dir, "export.shi"))
                  HarmMod.WriteExcelCSVFile(Path.Combine(Dir, "export.csv"))
              End Sub)
         Dim Shi As String = File.ReadAllText(Path.Combine(Dir, "export.shi"))
         Assert.Contains("NONLINEARLOAD NAME=DRIVES BUS=PCC1", Shi)
         Assert.Contains("{  49, ", Shi)
+        Assert.Contains("!    1. ATV61 100.0 HP", Shi)
+        Assert.Contains("{  1, " & Format(DrivesH1, "0.0000") & ", ", Shi)
         Dim Csv As String = File.ReadAllText(Path.Combine(Dir, "export.csv"))
         Assert.Contains(" 1, ATV61, 100.0,HP", Csv)
+        Assert.Contains(" 1, " & Format(DrivesH1, "0.0000") & ", ", Csv)
         Assert.Contains(" 5, " & Format(Math.Sqrt(HarmCurrDLL.TotalCurr(5).Re ^ 2 + HarmCurrDLL.TotalCurr(5).im ^ 2), "0.0000"), Csv)
 
         Dim Sho As String = Path.Combine(Dir, "export.sho")
@@ -199,7 +247,11 @@ Public Class SolveTests
         Assert.Equal("PCC1", Ascii(720))
         Assert.Equal("export.Drives", Ascii(752))
         Assert.Equal("BASE", Ascii(816))
+        ' The current data: the drives' set, then the total set, whose h1 is the report's.
+        Dim Amps As Func(Of Integer, Double) = Function(At) Math.Sqrt(BitConverter.ToDouble(Bytes, At) ^ 2 + BitConverter.ToDouble(Bytes, At + 8) ^ 2)
         Assert.Equal(HarmCurrDLL.TotalCurr(1).Re, BitConverter.ToDouble(Bytes, 2434))
+        Assert.Equal(DrivesH1, Amps(2434), 6)
+        Assert.Equal(ReportH1, Amps(2434 + 49 * 16), 6)
         Assert.Equal(2434 + 3 * 49 * 16, Bytes.Length)
     End Sub
 End Class
