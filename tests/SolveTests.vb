@@ -196,10 +196,15 @@ Public Class SolveTests
                  Report.Close()
              End Sub)
         Dim Pdf As String = Nothing
+        Dim Size As Long = -1
         For Wait As Integer = 1 To 60
             Threading.Thread.Sleep(500)
             Pdf = If(Directory.Exists(Out), Directory.GetFiles(Out).Except(Before).FirstOrDefault(), Nothing)
-            If Pdf IsNot Nothing AndAlso Wait > 4 Then Exit For
+            If Pdf IsNot Nothing Then
+                ' Read once the file has stopped growing.
+                If New FileInfo(Pdf).Length = Size Then Exit For
+                Size = New FileInfo(Pdf).Length
+            End If
         Next
         Assert.NotNull(Pdf)
         ' Ghostscript (beside cups-pdf) gives the text that lies on the pages.
