@@ -643,7 +643,8 @@ Partial Friend Class DriveEntry
         If CK_DLR.Checked Then
             TB_DLR.Enabled = True
             dDCLInMicroHenry = VB.Val(TB_DLR.Text)
-            [GLOBAL].HarmDriveSpec.LdcExt = (dDCLInMicroHenry / 1000000)
+            ' The fill on Activated checks the box before it shows LdcExt.
+            If Not bInInit Then [GLOBAL].HarmDriveSpec.LdcExt = (dDCLInMicroHenry / 1000000)
 
         Else
             TB_DLR.Enabled = False

@@ -34,6 +34,8 @@ Partial Class DriveEntry
 
         ' Get Delta  line reactor value
         ' Calculate total line reactor value
+        ' As in TB_LR_TextChanged: the designer and the fill must not write LdcExt.
+        If bInInit Or IsInitializing Then Exit Sub
 
         If bEnterData Then
             dDCLInMicroHenry = Val(TB_DLR.Text)

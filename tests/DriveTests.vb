@@ -114,13 +114,15 @@ Public Class DriveTests
              End Sub)
     End Sub
 
-    ' An ATV61 100 hp with a 3 %Z reactor, entered in the dialog and stored in branch 1; the drive list shows it.
+    ' An ATV61 100 hp with a 3 %Z reactor and a 200 uH DC choke, entered in the dialog and stored in branch 1; the drive list shows it.
     Private Function ListWithAReactorDrive() As DriveSelect
         Dim Entry As DriveEntry = NewDriveEntry(60, 480, 460)
         Choose(Entry.CB_Type, "ATV61")
         Choose(Entry.CB_HP, "100.00")
         Entry.RB_LineReactor.Checked = True
         Entry.TB_LR.Text = "3"
+        Entry.CK_DLR.Checked = True
+        Entry.TB_DLR.Text = "200"
         Entry.PB_Done.PerformClick()
         [GLOBAL].BrnList(1).DriveData = [GLOBAL].HarmDriveSpec
         [GLOBAL].NumBranches = 1
@@ -142,6 +144,7 @@ Public Class DriveTests
         OnUi(Sub()
                  With [GLOBAL].BrnList(1).DriveData
                      Assert.Equal(Before.Ldc, .Ldc)
+                     Assert.Equal(0.0002, .LdcExt, 9)
                      Assert.Equal(Before.LineReactor, .LineReactor)
                      Assert.Equal(Before.LineReactorExt, .LineReactorExt, 9)
                      Assert.Equal(Before.DriveReactor, .DriveReactor, 3)
