@@ -1,7 +1,7 @@
 ' Jobs 10 and 11: the drive list and the drive entry dialog.
 Public Class DriveTests
 
-    ' The drive entry dialog for a new drive, filled as the program fills it when it is activated.
+    ' The drive entry dialog for a new drive, filled as the program fills it when it shows.
     Private Function NewDriveEntry(ByVal Freq As Single, ByVal InputVolts As Single, ByVal MotorVolts As Single) As DriveEntry
         ' The input form of a job at this frequency sets the hp or kW ratings (EuroDrive).
         [GLOBAL].InitCaseVariables()
@@ -16,7 +16,6 @@ Public Class DriveTests
         [GLOBAL].HarmMotorVolt = MotorVolts
         Dim Entry As DriveEntry = DriveEntry.DefInstance
         Entry.Show()
-        CallPrivate(Entry, "DriveEntry_Activated", Entry, EventArgs.Empty)
         Return Entry
     End Function
 

@@ -1,6 +1,5 @@
 ' Jobs 12 to 17: the solution, the report window, copy, print and the three exports.
 Imports System.IO
-Imports System.Diagnostics
 
 Public Class SolveTests
 
@@ -208,7 +207,7 @@ Public Class SolveTests
         Next
         Assert.NotNull(Pdf)
         ' Ghostscript (beside cups-pdf) gives the text that lies on the pages.
-        Dim Gs As Process = Process.Start(New ProcessStartInfo("gs", "-q -sDEVICE=txtwrite -o - """ & Pdf & """") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Dim Gs As Diagnostics.Process = Diagnostics.Process.Start(New Diagnostics.ProcessStartInfo("gs", "-q -sDEVICE=txtwrite -o - """ & Pdf & """") With {.UseShellExecute = False, .RedirectStandardOutput = True})
         Dim Text As String = Gs.StandardOutput.ReadToEnd()
         Gs.WaitForExit()
         Assert.Contains("Harmonic Distortion Analysis Report, Page 1 of 2", Text)
