@@ -1,7 +1,5 @@
 ' Test helpers: one UI thread for the program's forms, reflection access to private members,
 ' and an answer to the message boxes a call shows (nobody clicks in CI).
-Imports System.Reflection
-Imports System.Threading
 
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 

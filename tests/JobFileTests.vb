@@ -1,5 +1,4 @@
 ' Jobs 3 to 6: new job, save, open (data versions 0.4 and 0.1 to 0.3), exit's save.
-Imports System.IO
 
 Public Class JobFileTests
     Private ReadOnly FileName As String = Path.Combine(Path.GetTempPath(), "harmcalc-test.job")

@@ -1,5 +1,4 @@
 ' Jobs 12 to 17: the solution, the report window, copy, print and the three exports.
-Imports System.IO
 
 Public Class SolveTests
 
@@ -241,7 +240,7 @@ Public Class SolveTests
         Assert.Contains(" 5, " & Format(Math.Sqrt(HarmCurrDLL.TotalCurr(5).Re ^ 2 + HarmCurrDLL.TotalCurr(5).im ^ 2), "0.0000"), Csv)
 
         Dim Sho As String = Path.Combine(Dir, "export.sho")
-        Assert.Equal({"OK"}.Length, Answering("OK", Sub() HarmMod.WriteSuperHarmOutFile(Sho)).Count)
+        Assert.Single(Answering("OK", Sub() HarmMod.WriteSuperHarmOutFile(Sho)))
         Dim Bytes As Byte() = File.ReadAllBytes(Sho)
         Dim Ascii As Func(Of Integer, String) = Function(At) System.Text.Encoding.ASCII.GetString(Bytes, At, 16).Split(Chr(0))(0)
         ' The offsets that the header gives: frequencies, names, variant, group, voltage and current data.
