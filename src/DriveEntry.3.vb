@@ -148,7 +148,9 @@ Partial Friend Class DriveEntry
 			Case MsgBoxResult.No
 
 		End Select
-		If (a <> 0) Then
+		' A drive opened with Add is not in the list yet (HarmThisDrive is NumBranches + 1): it is
+		' simply not added, and no listed drive is removed.
+		If (a <> 0) And HarmThisDrive <= NumBranches Then
 			'   Shift the branch list if deleted drive is not the last in the list
 
 			If HarmThisDrive <> NumBranches Then
@@ -167,8 +169,8 @@ Partial Friend Class DriveEntry
 			End With
 			NumBranches = NumBranches - 1
 			HarmDriveDeleted = -1
-			HarmDriveIsValid = 0
 		End If
+		If (a <> 0) Then HarmDriveIsValid = 0
 		' Closing a modal dialog keeps the form instance and its fields for the caller (Mono leaves the
 		' drive list disabled after Hide ends a nested modal dialog).
 		Me.Close()

@@ -153,18 +153,25 @@ Public Class DriveTests
     End Sub
 
     <Fact>
-    Public Sub DeleteInTheDialogRemovesThatDriveAndKeepsTheNext()
+    Public Sub DeleteInTheDialogRemovesOnlyAListedDriveAndKeepsTheNext()
         Dim List As DriveSelect = Nothing
         OnUi(Sub()
                  List = ListWithAReactorDrive()
                  [GLOBAL].BrnList(2).DriveData = [GLOBAL].BrnList(1).DriveData
                  [GLOBAL].BrnList(2).DriveData.DriveType = "ATV212"
                  [GLOBAL].NumBranches = 2
-                 ' Delete as soon as the dialog for drive 1 shows.
+                 ' Delete as soon as the dialog shows while two drives are listed.
                  AddHandler DriveEntry.DefInstance.VisibleChanged,
                      Sub()
                          If DriveEntry.DefInstance.Visible AndAlso [GLOBAL].NumBranches = 2 Then List.BeginInvoke(Sub() DriveEntry.DefInstance.PB_Delete.PerformClick())
                      End Sub
+             End Sub)
+        ' A drive opened with Add is not listed yet: deleting it keeps both listed drives.
+        Assert.Equal({"Delete Drive?"}, Answering("Yes", Sub() List.PB_Add.PerformClick()))
+        OnUi(Sub()
+                 Assert.Equal(2, [GLOBAL].NumBranches)
+                 Assert.Equal({"ATV61", "ATV212"}, {[GLOBAL].BrnList(1).DriveData.DriveType, [GLOBAL].BrnList(2).DriveData.DriveType})
+                 List.List1.SelectedIndex = 0
              End Sub)
         Assert.Equal({"Delete Drive?"}, Answering("Yes", Sub() List.PB_Edit.PerformClick()))
         OnUi(Sub()
