@@ -3,10 +3,8 @@
 Namespace System.Data.OleDb
 
     Public Class OleDbConnection
-        Private ReadOnly m_ConnectionString As String
-
+        ' The connection string names a Jet file that is never opened, so it is not kept.
         Public Sub New(ByVal ConnectionString As String)
-            m_ConnectionString = ConnectionString
         End Sub
 
         ' Nothing is opened, so there is nothing to close.
