@@ -189,14 +189,14 @@ Public Class SolveTests
                  ' Words drawn one after another keep a space between them.
                  Dim G As System.Drawing.Graphics = System.Drawing.Graphics.FromImage(New System.Drawing.Bitmap(100, 100))
                  CallPrivate(Report, "PrintLeftPos", "IEEE Std", CShort(0), G, "")
-                 Dim XPos As Single = Report.GetType().GetField("xPos", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(Report)
+                 Dim XPos As Single = Report.GetType().GetField("xPos", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Report)
                  Assert.True(XPos >= G.MeasureString("IEEE Std", New System.Drawing.Font("Arial", 9)).Width)
                  Report.Close()
              End Sub)
         Dim Pdf As String = Nothing
         Dim Size As Long = -1
         For Wait As Integer = 1 To 60
-            Threading.Thread.Sleep(500)
+            Thread.Sleep(500)
             Pdf = If(Directory.Exists(Out), Directory.GetFiles(Out).Except(Before).FirstOrDefault(), Nothing)
             If Pdf IsNot Nothing Then
                 ' Read once the file has stopped growing.
