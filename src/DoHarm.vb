@@ -603,7 +603,7 @@ Friend Class DoHarm
             NewLine()
         End If
         PrintLeftPos("PCC1: TDD (Current Distortion)", CShort(leftMar), e)
-        PrintLeftPos(Format(OutDat.fTHDIPCC2, "0.00%"), CShort(printTabs(8)), e)
+        PrintLeftPos(Format(OutDat.fCurTHD, "0.00%"), CShort(printTabs(8)), e)
         PrintRightPos(Format(Get_IEEE519MaxTDD((OutDat.fSCRatio)), "0.0") + "% TDD(maximum) per IEEE Std 519-2014", CShort(rightMar), e, "Bold")
         NewLine()
         NewLine()
@@ -669,8 +669,8 @@ Friend Class DoHarm
                     Buf = Format(GndHarm, "0.00%")
                 End If
                 PrintCenterPos(Buf, CShort(printTabs(ix)), e)
+                ix = ix + 3
             End If
-            ix = ix + 3
             If ihmx = 1 Then
                 Buf = ""
             Else
@@ -850,7 +850,7 @@ PrintRepErr:
         PrintLeftPos("Linear Load", CShort(printTabs(1)), e)
         PrintLeftPos(Format(HarmTemp.SysData.LinearLoadValue, "0.0"), CShort(printTabs(10)), e, "Bold")
         Dim temp As String
-        temp = "HP (" & Format(HarmTemp.SysData.LinearLoadPF, "0.00") & " PF)"
+        temp = IIf(HarmTemp.SysData.LinearLoadType = 1, "HP", "kW") & " (" & Format(HarmTemp.SysData.LinearLoadPF, "0.00") & " PF)"
         PrintLeftPos(temp, CShort(printTabs(12)), e, "Bold")
         NewLine()
         NewLine()
@@ -1049,7 +1049,8 @@ PrintRepErr:
         If CurBase = 0 Then
             CurBase = OutDat.fCurFund
         End If
-        ' ClearGrid runs before SizeCells adds columns and rows.
+        ' ClearGrid runs before SizeCells, which adds the columns and rows on the first
+        ' activation only.
         ClearGrid()
         Dim GndHarm As Single
         Dim HarmSumSq As Double
@@ -1059,7 +1060,7 @@ PrintRepErr:
         Dim HarmComma As String
 
         With GrdHarm
-            SizeCells(GrdHarm)
+            If .ColumnCount = 0 Then SizeCells(GrdHarm)
 
             HarmComma = vbLf & vbCr
             .Columns(0).HeaderCell.Value = "Harmonic"
@@ -1120,7 +1121,7 @@ PrintRepErr:
         TXTTHD1.Text = VB6.Format(OutDat.fVPCC1THD, "0.00%")
         VoltLimit.Text = VB6.Format(Get_IEEE519MaxVoltTHD((HarmTemp.SysData.fPriVolts)), "0.0") + "% IEEE Std 519-2014 Limit"
 
-        TxtTDD.Text = VB6.Format(OutDat.fTHDIPCC2, "0.00%")
+        TxtTDD.Text = VB6.Format(OutDat.fCurTHD, "0.00%")
         TDDLimit.Text = VB6.Format(Get_IEEE519MaxTDD((OutDat.fSCRatio)), "0.0") + "% IEEE Std 519-2014 Limit"
 
         ' Same 1 / TransImp ratio as the printed PCC2 line. It selects the PCC2 TDD limit below.

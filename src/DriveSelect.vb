@@ -142,8 +142,8 @@ Friend Class DriveSelect
         'Just reset all values
         RCablePerM = 0
         XCablePerM = 0
-        ' The table values are in milliohms per meter, and the divide by 1000 turns the result
-        ' into ohms.
+        ' The length is in feet and the table values are in ohms per 1000 feet, so the divide by
+        ' 1000 turns the result into ohms.
         CableLenM = DriveCable.Length / 1000
 
         'Find Impedance of Cable Run to Load

@@ -89,8 +89,8 @@ Partial Module DrvData
 
         ReDim DriveNames200(Max200DriveNames)
         ReDim DriveNames230(Max230DriveNames)
-        ReDim DriveNames230Hz50(Max200DriveNames)
-        ReDim DriveNames200Hz50(Max230DriveNames)
+        ReDim DriveNames230Hz50(Max230DriveNames)
+        ReDim DriveNames200Hz50(Max200DriveNames)
 
 
     End Sub

@@ -136,7 +136,7 @@ Module HarmCurrDLL
             pCmplx_voltage(i) = TotalCurr(i).im
         Next i
       
-        dFFT(pCmplx_current, pCmplx_voltage, 9, 1)
+        dFFT(pCmplx_current, pCmplx_voltage, 9, -1)
         WaveForm = pCmplx_current
         For i = 0 To 49
             pVolt2(i) = CabsFunc(VBus(i))

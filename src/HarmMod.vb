@@ -336,6 +336,7 @@ badfile:
         End With
         Exit Sub
 badfile:
+        FileClose(fh)
         MsgBox("Error writing file: " & Err.Description)
     End Sub
 

@@ -219,7 +219,11 @@ Public Class DriveTests
                  With [GLOBAL].BrnList(1).DriveData
                      Assert.Equal(CblData.Z_CU_Mag(0).Re, .CalcR, 5)
                      Assert.Equal(CblData.Z_CU_Mag(0).im + 0.05 * 480 * 480 / (100 * 746), .CalcX, 5)
+                     ' Aluminium in magnetic conduit has aluminium's resistance.
+                     .DriveCable.Type = 1
                  End With
+                 CallPrivate(List, "CalcDriveImpedance", CShort(1))
+                 Assert.Equal(CblData.Z_AL_Non(0).Re, [GLOBAL].BrnList(1).DriveData.CalcR, 5)
                  List.Close()
              End Sub)
     End Sub

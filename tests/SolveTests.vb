@@ -37,7 +37,15 @@ Public Class SolveTests
                  Dim Form As ClickForm = NewJob(2)
                  Form.PB_Solve.PerformClick()
                  Dim Report As DoHarm = DoHarm.DefInstance
+                 ' Each activation fills the grid again; it keeps its six columns and 50 rows.
                  CallPrivate(Report, "ShowHarmonics")
+                 CallPrivate(Report, "ShowHarmonics")
+                 Assert.Equal(6, Report.GrdHarm.ColumnCount)
+                 Assert.Equal(50, Report.GrdHarm.RowCount)
+                 ' PCC1's TDD is on the demand current, as in the copied report.
+                 Assert.Equal(Format(HarmMod.OutDat.fCurTHD, "0.00%"), Report.TxtTDD.Text)
+                 ' The waveform is the inverse transform of the spectrum, in amps.
+                 Assert.InRange([GLOBAL].WaveForm.Max(), 0.5 * HarmMod.HarmCurr(1), HarmMod.HarmCurr.Sum())
 
                  Assert.Equal(Str(49), Report.GrdHarm.Item(0, 48).Value)
                  Assert.Equal(Format(HarmMod.HarmCurr(5), "0.00"), Report.GrdHarm.Item(5, 4).Value)
@@ -176,7 +184,12 @@ Public Class SolveTests
     Public Sub PrintedReportHoldsEveryColumnAndHarmonicWithWordsApart()
         Dim Report As DoHarm = Nothing
         OnUi(Sub()
-                 Solve(NewJob(2, 10))
+                 ' A generator job with a 50 kW linear load.
+                 Dim Form As ClickForm = NewJob(2, 10)
+                 CallPrivate(Form, "Image2_Click", Nothing, EventArgs.Empty)
+                 [GLOBAL].HarmTemp.SysData.LinearLoadType = 2
+                 [GLOBAL].HarmTemp.SysData.LinearLoadValue = 50
+                 Solve(Form)
                  Report = DoHarm.DefInstance
              End Sub)
         ' The PDF printer of stubs/setup-printer.sh writes each job to ~/PDF.
@@ -212,6 +225,14 @@ Public Class SolveTests
         Assert.Contains("Harmonic Distortion Analysis Report, Page 1 of 2", Text)
         Assert.Contains("Harmonic Distortion Analysis Report, Page 2 of 2", Text)
         Assert.Matches("\n\s*49\s", Text)
+        ' The linear load keeps its unit; PCC1's TDD is on the demand current, as in the copied report.
+        Assert.Matches("Linear Load\s+50\.0\s+kW", Text)
+        Assert.Matches("PCC1:\s*TDD\s*\(Current Distortion\)\s+" & Format(HarmMod.OutDat.fCurTHD, "0.00%"), Text)
+        ' With a generator there is no PCC1 column: the first distortion sits under "PCC2 Volt".
+        Dim Lines As String() = Text.Split(CChar(vbLf))
+        Dim Head As String = Lines.First(Function(L) L.Contains("PCC2 Volt"))
+        Dim Row As String = Lines.First(Function(L) L.Trim().StartsWith("5 ") AndAlso L.Contains(" 300 "))
+        Assert.InRange(Row.IndexOf("%"), Head.IndexOf("PCC2 Volt"), Head.IndexOf("PCC2 Volt") + 9)
     End Sub
 
     <Fact>
