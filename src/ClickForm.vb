@@ -100,6 +100,8 @@ Partial Friend Class ClickForm
 
         Dim myGraphics As Graphics = PB_Job.CreateGraphics
         myGraphics.DrawLine(myPen, 1, 1, 10, 20)
+        myGraphics.Dispose()
+        myPen.Dispose()
         Dim N, FreqIndex As Short
         Dim SaveIsChanged As Short
 

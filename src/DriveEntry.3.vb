@@ -423,12 +423,12 @@ Partial Friend Class DriveEntry
     Private Sub E_CABLENGTH_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles E_CABLENGTH.TextChanged
 
         Dim length As Double
-        ' CType throws on an empty string, so an empty field becomes "0" first. Setting Text here
-        ' raises TextChanged again, and that pass sees "0".
+        ' An empty field becomes "0". Setting Text here raises TextChanged again, and that pass
+        ' sees "0". Val reads "." or "1.2." as far as they are a number, as Done does.
         If E_CABLENGTH.Text.Length < 1 Then
             E_CABLENGTH.Text = "0"
         End If
-        length = CType(E_CABLENGTH.Text, Double)
+        length = VB.Val(E_CABLENGTH.Text)
 
         ' The range is 0 to 1,000,000. Resetting to "0" raises TextChanged once more, and that
         ' value is in range.
@@ -445,7 +445,7 @@ Partial Friend Class DriveEntry
             E_CABLENGTH.Text = "0"
         End If
 
-        length = CType(E_CABLENGTH.Text, Double)
+        length = VB.Val(E_CABLENGTH.Text)
 
         If length < 0.0# Or length > 1000000.0# Then
 

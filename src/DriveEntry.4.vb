@@ -201,9 +201,9 @@ Partial Class DriveEntry
         Dim dVolt, dKW, xKW, dVpa As Double
         Dim dZ, dL, dZPercentage As Double
 
-        ' if drive is not selected
+        ' if drive is not selected there is no power to refer the impedance to: no inductance
         If CB_HP.SelectedIndex < 0 Then
-            dKW = 0
+            Return 0
         Else
             dKW = DrivePower(CB_HP.SelectedIndex)
         End If
@@ -279,19 +279,20 @@ Partial Class DriveEntry
         Dim k As Object
         k = arr(0)
         If TypeOf (k) Is String Then
-            For Each k In arr
-                k = ""
+            Dim i As Integer
+            For i = 0 To arr.Length - 1
+                arr(i) = ""
             Next
         Else
             If TypeOf (arr.GetValue(0)) Is Short Then
                 Dim i As Integer
                 For i = 0 To arr.Length - 1
-                    arr(i, 0) = 0
+                    arr(i) = 0
                 Next
             ElseIf TypeOf (arr.GetValue(0)) Is Double Then
                 Dim i As Integer
                 For i = 0 To arr.Length - 1
-                    arr(i, 0) = 0.0
+                    arr(i) = 0.0
                 Next
             End If
         End If

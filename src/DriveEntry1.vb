@@ -393,6 +393,7 @@ Partial Friend Class DriveEntry
 			If NumHPStrings = 0 Then
 				HarmDriveIsValid = 0
 				Me.Close()
+				Exit Sub
 			Else
 				' A negative rating means none is set, so the first listed rating is used.
 				If HarmDriveSpec.DriveHP < 0 Then

@@ -329,6 +329,9 @@ Friend Class JobInfo
 
         ' Both fonts must exist before Printer.Print, because Printer_PrintPage reads printFont
         ' and printFontB and would fail on Nothing.
+        ' The fonts of an earlier print are released first.
+        If printFont IsNot Nothing Then printFont.Dispose()
+        If printFontB IsNot Nothing Then printFontB.Dispose()
         printFont = New Font("Arial", 10)
         printFontB = New Font("Arial", 10, FontStyle.Bold)
 

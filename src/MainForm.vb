@@ -59,8 +59,13 @@ Friend Class MainForm
                 Case MsgBoxResult.Yes
                     If QSaveFile(Gbl_Filename, 0) <= 1 Then
                         MainMDIForm.DefInstance.Close()
+                    Else
+                        Exit Sub
                     End If
                 Case MsgBoxResult.No
+                Case Else
+                    ' Cancel keeps the program and the job.
+                    Exit Sub
             End Select
         Else
             MainMDIForm.DefInstance.Close()
@@ -93,7 +98,8 @@ Friend Class MainForm
             Case 3
             Case 4
                 ExitProg()
-                MainMDIForm.DefInstance.Close()
+                ' ExitProg returns only when the exit is cancelled or the save fails.
+                If DataIsDirty = 0 Then MainMDIForm.DefInstance.Close()
         End Select
     End Sub
 
@@ -205,9 +211,10 @@ ErrHandler:
         Dim result As Short
         If DataIsDirty <> 0 Then
             result = QSaveFile(Gbl_Filename, True)
-            DataIsDirty = False
+            If result <= 1 Then DataIsDirty = False
         End If
-        Call NewJobFile()
+        ' A job whose save failed or was cancelled is kept.
+        If DataIsDirty = 0 Then Call NewJobFile()
         LBL_New.ForeColor = System.Drawing.ColorTranslator.FromOle(&H80000012)
     End Sub
 
@@ -224,7 +231,7 @@ ErrHandler:
         Dim result As Short
         If DataIsDirty <> 0 Then
             result = QSaveFile(Gbl_Filename, True)
-            DataIsDirty = False
+            If result <= 1 Then DataIsDirty = False
         End If
         Call OpenJobFile()
         LBL_Open.ForeColor = System.Drawing.ColorTranslator.FromOle(&H80000012)

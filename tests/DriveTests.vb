@@ -31,6 +31,8 @@ Public Class DriveTests
                  Choose(Entry.CB_HP, "100.00")
                  Entry.RB_LineReactor.Checked = True
                  Entry.TB_LR.Text = "3"
+                 ' A lone period in the cable length reads as 0.
+                 Entry.E_CABLENGTH.Text = "."
                  Entry.E_CABLENGTH.Text = "200"
                  Dim ExpectedL As Double = CallPrivate(Entry, "GetLFrom_Z", 3.0)
                  ' The reactor box is the external reactor; the built-in ones stay the catalogue's.

@@ -164,6 +164,31 @@ Public Class JobFileTests
     End Sub
 
     <Fact>
+    Public Sub CancelledSaveKeepsTheChangedJob()
+        Dim Main As MainForm = Nothing
+        OnUi(Sub()
+                 [GLOBAL].InitCaseVariables()
+                 [GLOBAL].Gbl_Filename = "Unnamed"
+                 [GLOBAL].CurJob.JobName = "Unsaved"
+                 [GLOBAL].DataIsDirty = -1
+                 Main = MainForm.DefInstance
+             End Sub)
+        Try
+            ' Exit, then Cancel in the save prompt: the program goes on.
+            Assert.Equal({"Save Job?"}, Answering("Cancel", Sub() CallPrivate(Main, "ExitProg")))
+            ' New and Open, with the save dialog cancelled: the job and its changed state stay.
+            Answering("Cancel", Sub() CallPrivate(Main, "LBL_New_Click", Nothing, EventArgs.Empty))
+            Assert.Equal("Unsaved", [GLOBAL].CurJob.JobName)
+            Answering("Cancel", Sub() CallPrivate(Main, "LBL_Open_Click", Nothing, EventArgs.Empty))
+            Assert.Equal("Unsaved", [GLOBAL].CurJob.JobName)
+            Assert.NotEqual(0, [GLOBAL].DataIsDirty)
+        Finally
+            ' A changed job would make the main window's closing at the end of the run ask where to save.
+            [GLOBAL].DataIsDirty = 0
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub FailedSaveKeepsTheOldName()
         [GLOBAL].Gbl_Filename = "kept.job"
         Dim Result As Short
