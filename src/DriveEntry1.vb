@@ -371,6 +371,8 @@ Partial Friend Class DriveEntry
 			Else
 				HarmDriveSpec.DriveType = HarmDriveSpec.DriveType.Trim()
 				i = GetItemIndex(CB_Type, HarmDriveSpec.DriveType)
+				' A type not offered at this voltage and frequency starts from the first one, as a new drive does.
+				If i < 0 Then i = 0
 			End If
 			CB_Type.SelectedIndex = i 'set the present selection to DriveTypeString(j)
 			'Set up the drive pulse dropdown list

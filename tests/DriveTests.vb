@@ -150,6 +150,15 @@ Public Class DriveTests
                      Assert.Equal(Before.LineReactorExt, .LineReactorExt, 9)
                      Assert.Equal(Before.DriveReactor, .DriveReactor, 3)
                  End With
+                 ' At 50 Hz and 500 V no ATV61 is offered: the dialog opens on the first type, and Cancel keeps the drive.
+                 [GLOBAL].HarmTemp.SysData.SysFreq = 50
+                 [GLOBAL].HarmTemp.SysData.SysVolt = 500
+                 [GLOBAL].HarmTemp.SysData.MotorVolt = 500
+                 List.List1.SelectedIndex = 0
+             End Sub)
+        Answering("Cancel", Sub() List.PB_Edit.PerformClick())
+        OnUi(Sub()
+                 Assert.Equal("ATV61", [GLOBAL].BrnList(1).DriveData.DriveType)
                  List.Close()
              End Sub)
     End Sub
