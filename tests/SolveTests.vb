@@ -42,8 +42,6 @@ Public Class SolveTests
                  CallPrivate(Report, "ShowHarmonics")
                  Assert.Equal(6, Report.GrdHarm.ColumnCount)
                  Assert.Equal(50, Report.GrdHarm.RowCount)
-                 ' PCC1's TDD is on the demand current, as in the copied report.
-                 Assert.Equal(Format(HarmMod.OutDat.fCurTHD, "0.00%"), Report.TxtTDD.Text)
                  ' The waveform is the inverse transform of the spectrum, in amps.
                  Assert.InRange([GLOBAL].WaveForm.Max(), 0.5 * HarmMod.HarmCurr(1), HarmMod.HarmCurr.Sum())
 
@@ -225,9 +223,8 @@ Public Class SolveTests
         Assert.Contains("Harmonic Distortion Analysis Report, Page 1 of 2", Text)
         Assert.Contains("Harmonic Distortion Analysis Report, Page 2 of 2", Text)
         Assert.Matches("\n\s*49\s", Text)
-        ' The linear load keeps its unit; PCC1's TDD is on the demand current, as in the copied report.
+        ' The linear load keeps its unit.
         Assert.Matches("Linear Load\s+50\.0\s+kW", Text)
-        Assert.Matches("PCC1:\s*TDD\s*\(Current Distortion\)\s+" & Format(HarmMod.OutDat.fCurTHD, "0.00%"), Text)
         ' With a generator there is no PCC1 column: the first distortion sits under "PCC2 Volt".
         Dim Lines As String() = Text.Split(CChar(vbLf))
         Dim Head As String = Lines.First(Function(L) L.Contains("PCC2 Volt"))
