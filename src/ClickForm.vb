@@ -124,13 +124,13 @@ Partial Friend Class ClickForm
         HTMLHelp.SetHelpKeyword(Txt_GenkW, "Generator Subtransient Reactance")
 
         HTMLHelp.SetHelpNavigator(Txt_kva, System.Windows.Forms.HelpNavigator.KeywordIndex)
-        HTMLHelp.SetHelpKeyword(Txt_kva, CStr(32))
+        HTMLHelp.SetHelpKeyword(Txt_kva, "32")
 
         HTMLHelp.SetHelpNavigator(Txt_percentZ, System.Windows.Forms.HelpNavigator.KeywordIndex)
-        HTMLHelp.SetHelpKeyword(Txt_percentZ, CStr(32))
+        HTMLHelp.SetHelpKeyword(Txt_percentZ, "32")
 
         HTMLHelp.SetHelpNavigator(Txt_XR, System.Windows.Forms.HelpNavigator.KeywordIndex)
-        HTMLHelp.SetHelpKeyword(Txt_XR, CStr(32))
+        HTMLHelp.SetHelpKeyword(Txt_XR, "32")
 
         HTMLHelp.SetHelpNavigator(TXT_SCA, System.Windows.Forms.HelpNavigator.KeywordIndex)
         HTMLHelp.SetHelpKeyword(TXT_SCA, "")
@@ -617,7 +617,7 @@ L0:
             'USE BASE OF KVA OF GENERATOR
             kVAbase = (1000 * HarmTemp.SysData.fGenkW / 1.732 / HarmTemp.SysData.SysVolt / HarmTemp.SysData.fGenPF)
 
-            tempr = CDbl(HarmTemp.SysData.fGenXdpp * (1000 * HarmTemp.SysData.fGenkW / 745.7 / 100000 / HarmTemp.SysData.TransImp))
+            tempr = HarmTemp.SysData.fGenXdpp * (1000 * HarmTemp.SysData.fGenkW / 745.7 / 100000 / HarmTemp.SysData.TransImp)
             ' kVAbase, computed just above, is the generator's rated line current in amps: 400 kW
             ' at 480 V and 0.8 PF gives 400000 / 1.732 / 480 / 0.8 ≈ 601 A. V² / 601 / 1000 =
             ' 230400 / 601 / 1000 ≈ 0.383 ohm is the generator impedance used as the only source.
@@ -668,7 +668,7 @@ L0:
                 ' reactance in ohms: (Vpri/√3)·(VLL/Vpri)²/Isc. For example, 13200 V primary, 480
                 ' V input and 12000 A give 7621 × 0.001322 / 12000 ≈ 0.00084 ohm. A zero fSCCurr
                 ' is caught just above, and then the source adds no reactance.
-                newimp = CDbl(CDbl(HarmTemp.SysData.fPriVolts / Math.Sqrt(3)) * (CDbl(HarmSysDat.fVLL / HarmTemp.SysData.fPriVolts) ^ 2) / HarmTemp.SysData.fSCCurr)
+                newimp = HarmTemp.SysData.fPriVolts / Math.Sqrt(3) * (HarmSysDat.fVLL / HarmTemp.SysData.fPriVolts) ^ 2 / HarmTemp.SysData.fSCCurr
                 HarmSysDat.Xs = newimp
             End If
             'COMPUTE THE Req VALUE IN BASE TERMS AT THE TRANSFORMER
@@ -1280,7 +1280,7 @@ L0:
 
         Else
             EuroDrive = True
-            GFV.g_ConversionFactor = 0.7457
+            GFV.g_ConversionFactor = HPToKW
         End If
 
 

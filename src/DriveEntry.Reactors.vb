@@ -110,8 +110,8 @@ Partial Class DriveEntry
         ' Weights: line and built-in line reactors count in full, DC-link reactors at 0.65.
         ' Example: 100 µH line, 200 µH external DC link, 0 built-in DC link and 50 µH built-in
         ' line give 100 + 130 + 0 + 50 = 280 µH.
-        Dim dTotalLRInMicroHenry As Double = dLINRInMicroHenry + (0.65 * dDCLRInMicroHenry) + _
-                                      (0.65 * dBuildInDCLInMircoHencry) + _
+        Dim dTotalLRInMicroHenry As Double = dLINRInMicroHenry + (DCToACReactor * dDCLRInMicroHenry) + _
+                                      (DCToACReactor * dBuildInDCLInMircoHencry) + _
                                        dBuildInLRInMircoHencry
 
         ' This also updates lbl_Total_LRZ, which GetTotalLRInPercentageZ reads. With no drive
@@ -245,12 +245,12 @@ Partial Class DriveEntry
     ' validate input line value < critera
     Private Sub TB_DLR_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TB_DLR.Validating
 
-        Dim xxx As Double
+        Dim DLRData As Double
 
-        xxx = Val(TB_DLR.Text)
+        DLRData = Val(TB_DLR.Text)
         ' The allowed range is 0 to 100000 inclusive. Val returns 0 for non-numeric text, so
         ' such text passes. Cancel keeps focus in the box until the value is fixed.
-        If xxx < 0 Or xxx > 100000 Then
+        If DLRData < 0 Or DLRData > 100000 Then
             e.Cancel = True
             ErrProvider.SetError(TB_DLR, "The size of line reactor is out of range!")
         End If

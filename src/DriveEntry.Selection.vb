@@ -275,7 +275,7 @@ Partial Friend Class DriveEntry
 		Else 'no more than 6 pulse
 			CB_Pulse.Items.Add("6")
 		End If
-		If (HarmDriveSpec.NumPulses > 0) And (CB_Pulse.Items.Count > CInt(1)) Then
+		If (HarmDriveSpec.NumPulses > 0) And (CB_Pulse.Items.Count > 1) Then
 			'UPGRADE_WARNING: Couldn't resolve default property of object HarmDriveSpec.NumPulses. Click for more: 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="6A50421D-15FE-4896-8A1B-2EC21E9037B2"'
 			CB_Pulse.SelectedIndex = CInt(HarmDriveSpec.NumPulses / 6 - 1) 'use user selected one if available
 		Else

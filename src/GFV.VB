@@ -49,10 +49,10 @@ Public Module GFV
 
     Public Function GetHelpFile(Optional ByVal sHelpFileName As String = "HarmCalc.chm") As String
         Dim slash As Integer
-        Dim cnt As String = System.Reflection.Assembly.GetExecutingAssembly().Location
+        Dim exePath As String = System.Reflection.Assembly.GetExecutingAssembly().Location
         Dim Filename As String
-        slash = cnt.LastIndexOf("\")
-        Filename = cnt.Substring(0, slash + 1)
+        slash = exePath.LastIndexOf("\")
+        Filename = exePath.Substring(0, slash + 1)
         Return (Filename & sHelpFileName)
     End Function
 

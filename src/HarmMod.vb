@@ -225,7 +225,7 @@ badfile:
             .Finishtime = 1   'one hour
             .Mode = 0   '(0 = Rectangular)
             ' Angular base in rad/s; 60 Hz gives about 376.99.
-            .Fbase = HarmTemp.SysData.SysFreq * 2 * 3.14159
+            .Fbase = HarmTemp.SysData.SysFreq * 2 * pi
             .SizeVoltageName = 16
             .SizeCurrentName = 32
             .Sizevariantname = 16
