@@ -1,7 +1,5 @@
 ' Stand-in for Microsoft.VisualBasic.Compatibility.VB6 (the VB6 compatibility library, not on this machine).
 ' Only the members HarmCalc calls, written from its callers.
-Imports System.ComponentModel
-Imports System.Drawing
 
 Namespace Microsoft.VisualBasic.Compatibility.VB6
 
