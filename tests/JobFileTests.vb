@@ -165,13 +165,14 @@ Public Class JobFileTests
 
     <Fact>
     Public Sub CancelledSaveKeepsTheChangedJob()
+        ' The main window first: the first one's Load clears the changed flag.
         Dim Main As MainForm = Nothing
+        OnUi(Sub() Main = MainForm.DefInstance)
         OnUi(Sub()
                  [GLOBAL].InitCaseVariables()
                  [GLOBAL].Gbl_Filename = "Unnamed"
                  [GLOBAL].CurJob.JobName = "Unsaved"
                  [GLOBAL].DataIsDirty = -1
-                 Main = MainForm.DefInstance
              End Sub)
         Try
             ' Exit, then Cancel in the save prompt: the program goes on.
