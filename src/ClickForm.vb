@@ -374,7 +374,6 @@ Partial Friend Class ClickForm
     End Sub
 
     Public Sub mnuContents_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuContents.Click
-        Dim helpString As String = Nothing
         System.Windows.Forms.Help.ShowHelp(Me, GFV.GetHelpFile("HarmCalc.chm"), System.Windows.Forms.HelpNavigator.TableOfContents)
     End Sub
 
@@ -597,7 +596,7 @@ L0:
         'generator only case.
         '- --------------------------------------------------------------------------
         On Error GoTo L0
-        Dim templimp, newimp, pcc1volts, factor As Double
+        Dim templimp, newimp, pcc1volts As Double
         Dim transimp, tempr, SC_Impedr, kVAbase As Double
 
         HarmSysDat.iNumPhase = HarmTemp.SysData.NumPhase
@@ -1540,7 +1539,7 @@ L0:
     Private Sub CheckTransformerSize()
         ' If drives selected are higher than allowed transformer size than
         'disable the solve button.
-        Dim k, LargestFound As Integer
+        Dim k As Integer
         Dim cuttoff As Double = 0.0
         If NumBranches >= 1 Then
             For k = 1 To NumBranches

@@ -14,7 +14,6 @@ Partial Friend Class DriveEntry
 		
 		Dim k, L As Short
 		Dim SelStr As String
-		Dim Tmp As New VB6.FixedLengthString(12)
 
 		' Starting at 0 means the first match lands in slot 0. If nothing matches, the count stays
 		' 0 and the arrays keep whatever they held before.
@@ -335,7 +334,6 @@ Partial Friend Class DriveEntry
 		
 		Dim k, L As Short
 		Dim SelStr As String
-		Dim Tmp As New VB6.FixedLengthString(12)
         'UPGRADE_WARNING: Couldn't resolve default property of object VoltRating. Click for more: 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="6A50421D-15FE-4896-8A1B-2EC21E9037B2"'
         System.Diagnostics.Debug.WriteLine("VoltRating = " & VoltRating)
 

@@ -69,7 +69,6 @@ Partial Friend Class DriveEntry
 
 
     Private Sub CB_HP_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CB_HP.SelectedIndexChanged
-        Dim i As Short
         If bInInit Then Exit Sub
 
 
@@ -291,7 +290,6 @@ Partial Friend Class DriveEntry
 		Dim i As Short
 		Dim Temp As Double
 		Dim j, k As Short
-		Dim NoWyeDelta As Boolean
 		Dim iPresentFreq As Integer
 		
 		' Purpose :  Fills the combo boxes with items, and selects default choice,

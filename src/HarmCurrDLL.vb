@@ -91,14 +91,10 @@ Module HarmCurrDLL
     Public Function SolveSystem(ByRef pOutData As [GLOBAL].SSysOutputData, ByRef pVolt1() As Double, ByRef pVolt2() As Double, ByRef pCurr() As Double) As Short
         On Error GoTo Err_
         Dim Pinp As Cmath.Complex
-        Dim Plin As Cmath.Complex
         Dim i As Short
         Dim THDV1, THDV2, THDC As Double
-        Dim LoadCurr As Cmath.Complex
         Dim NETR As Cmath.Complex
         Dim InducVolt As Cmath.Complex
-        Dim CmplxTmpVal As Cmath.Complex
-        Dim dbTmpVal As Double
         Dim comCur As Cmath.Complex
         Dim pCmplx_current() As Double
         Dim pCmplx_voltage() As Double
@@ -198,7 +194,6 @@ Module HarmCurrDLL
         pOutData.fSourceR = CSng(HarmSysDat.r)
         pOutData.fRMSCur = CSng(Math.Sqrt(THDC + pCurr(1) ^ 2))
         pOutData.fRMSVolt = CSng(Math.Sqrt(THDV2 + pVolt2(1) ^ 2))
-        dbTmpVal = 0.003
         comCur = TotalCurr(1)
         Call Conjg(comCur)
         Call Cmul(Pinp, VBus(1), comCur)
@@ -255,14 +250,7 @@ Err_:
     '*    Abstract:      Iterate the system solution
     '***********************************************************************************
     Public Sub Solve()
-        Dim TestVoltage As Cmath.Complex
-        Dim Diff As Cmath.Complex
-        Dim Serror As Cmath.Complex
-        Dim oldT As Double
-        Dim Cerror As Cmath.Complex
         Dim niter As Integer
-        Dim MinNumIter As Integer
-        Dim File As Integer
 
         ' Half of one sample time at 512 samples per cycle, because the DC link model takes two
         ' steps per sample; at 60 Hz this is about 16.3 microseconds.
@@ -299,7 +287,7 @@ Err_:
     '***********************************************************************************
     Public Sub ComputeBusVoltages()
         Dim I As Integer
-        Dim RotationV, SourceAng, ComplexTempVar2, ComplexTempVar, Source, CTmpSourceImp, CCurrTotBus1 As Cmath.Complex
+        Dim RotationV, ComplexTempVar, Source, CTmpSourceImp, CCurrTotBus1 As Cmath.Complex
 
         'This is important the signal source is rotated so that the HSource angle is zero
         Call Cmath.Cmplx(RotationV, Cos(0.523598), -Sin(0.523598))
@@ -349,8 +337,7 @@ Err_:
 
         Dim tmpsin, Copt As Double
         Dim i, j, iappend, idx As Integer
-        Dim ovAng, A, ComplexYZ As Cmath.Complex
-        Dim VBusRe, VBusIm As Double
+        Dim ovAng, A As Cmath.Complex
         Dim iharmscale As Double
 
         VWaveForm.Initialize()
@@ -421,11 +408,9 @@ Err_:
         Dim omg As Double
 
         Dim L As Double
-        Dim R As Double
         Dim C As Double
         Dim ifo As Double
         Dim Req As Double
-        Dim I As Double
         Dim ifp1 As Double
         Dim Vo As Double
         Dim VIOLD As Double
@@ -438,7 +423,6 @@ Err_:
         Dim iout1 As Double
         Dim k, j, k1 As Integer
         Dim k2 As Integer
-        Dim TotalPower As Double
         Dim Lreq As Double
         Dim Rreq As Double
         Dim Pinp As Double
@@ -525,7 +509,7 @@ Err_:
         Dim atten As Double
         Dim iharmscale As Double
         
-        Dim dummy1, dummy2 As Double
+        Dim dummy1 As Double
         Dim CompAtten As Cmath.Complex
         Dim isWyeDelta As Boolean
         Dim sqr2 As Double
@@ -614,7 +598,6 @@ Err_:
     '*
     '***********************************************************************************
     Public Sub ComputeBranchCurrents()
-        Dim tmpcurr As Cmath.Complex
         Dim comCur(49) As Cmath.Complex
         Dim comLoadCurr As Cmath.Complex
         Dim pwrLinearLoad As Double

@@ -199,11 +199,6 @@ ErrHandler:
     End Sub
 
     Private Sub LBL_Exit_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles LBL_Exit.MouseDown
-        Dim Button As Short = eventArgs.Button \ &H100000
-        Dim Shift As Short = System.Windows.Forms.Control.ModifierKeys \ &H10000
-        Dim X As Single = VB6.PixelsToTwipsX(eventArgs.X)
-        Dim Y As Single = VB6.PixelsToTwipsY(eventArgs.Y)
-
         LBL_Exit.ForeColor = System.Drawing.ColorTranslator.FromOle(RGB(255, 0, 0))
     End Sub
 
@@ -219,11 +214,6 @@ ErrHandler:
     End Sub
 
     Private Sub LBL_New_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles LBL_New.MouseDown
-        Dim Button As Short = eventArgs.Button \ &H100000
-        Dim Shift As Short = System.Windows.Forms.Control.ModifierKeys \ &H10000
-        Dim X As Single = VB6.PixelsToTwipsX(eventArgs.X)
-        Dim Y As Single = VB6.PixelsToTwipsY(eventArgs.Y)
-
         LBL_New.ForeColor = System.Drawing.ColorTranslator.FromOle(RGB(255, 0, 0))
     End Sub
 
@@ -238,11 +228,6 @@ ErrHandler:
     End Sub
 
     Private Sub LBL_Open_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles LBL_Open.MouseDown
-        Dim Button As Short = eventArgs.Button \ &H100000
-        Dim Shift As Short = System.Windows.Forms.Control.ModifierKeys \ &H10000
-        Dim X As Single = VB6.PixelsToTwipsX(eventArgs.X)
-        Dim Y As Single = VB6.PixelsToTwipsY(eventArgs.Y)
-
         LBL_Open.ForeColor = System.Drawing.ColorTranslator.FromOle(RGB(255, 0, 0))
     End Sub
 

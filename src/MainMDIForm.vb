@@ -115,7 +115,6 @@ Friend Class MainMDIForm
     End Sub
 	
 	Private Sub helpmnu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles helpmnu.Click
-		Dim sTemp As String = Nothing
 		
 		' Opens the table of contents of the help file; F1 reaches this through helpmnu's
 		' shortcut.
