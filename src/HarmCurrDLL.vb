@@ -97,7 +97,7 @@ Module HarmCurrDLL
         Dim InducVolt As Cmath.Complex
         Dim comCur As Cmath.Complex
         Dim pCmplx_current() As Double
-        Dim pCmplx_voltage() As Double
+        Dim pCmplx_current_im() As Double
         Dim Vfact As Double
 
         TotalWatts = 0
@@ -124,15 +124,15 @@ Module HarmCurrDLL
         ' The reported fundamental includes the linear load; harmonics come from the drives only.
         Call Cmath.CAdd(comCur, TotalCurr(1), LinearLoadCurr)
         ReDim pCmplx_current(512)
-        ReDim pCmplx_voltage(512)
+        ReDim pCmplx_current_im(512)
         pCmplx_current(1) = TotalCurr(1).Re + LinearLoadCurr.Re
-        pCmplx_voltage(1) = TotalCurr(1).im + LinearLoadCurr.im
+        pCmplx_current_im(1) = TotalCurr(1).im + LinearLoadCurr.im
         For i = 2 To 49
             pCmplx_current(i) = TotalCurr(i).Re
-            pCmplx_voltage(i) = TotalCurr(i).im
+            pCmplx_current_im(i) = TotalCurr(i).im
         Next i
       
-        dFFT(pCmplx_current, pCmplx_voltage, 9, -1)
+        dFFT(pCmplx_current, pCmplx_current_im, 9, -1)
         WaveForm = pCmplx_current
         For i = 0 To 49
             pVolt2(i) = CabsFunc(VBus(i))
