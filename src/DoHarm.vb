@@ -275,8 +275,6 @@ Friend Class DoHarm
     End Sub
 	
 	Public Sub MI_CONTENTS_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MI_Contents.Click
-		Dim NavType As String
-        NavType = Nothing
         Call System.Windows.Forms.Help.ShowHelp((Me), GFV.GetHelpFile("HarmCalc.chm"), System.Windows.Forms.HelpNavigator.TableOfContents)
     End Sub
 	
@@ -1057,14 +1055,12 @@ PrintRepErr:
         Dim THDISqrd As Double
         Dim isubFreq As Integer
         Dim iHarm As Object
-        Dim HarmComma As String
 
         With GrdHarm
             If .ColumnCount = 0 Then SizeCells(GrdHarm)
 
-            HarmComma = vbLf & vbCr
             .Columns(0).HeaderCell.Value = "Harmonic"
-            .Columns(1).HeaderCell.Value = "Frequency" & HarmComma & "(Hz)"
+            .Columns(1).HeaderCell.Value = "Frequency" & vbLf & vbCr & "(Hz)"
             .Columns(2).HeaderCell.Value = "PCC1 Distortion (%)"
             .Columns(3).HeaderCell.Value = "PCC2 Distortion (%)"
             .Columns(4).HeaderCell.Value = "Current Distortion (%)"
@@ -1148,12 +1144,9 @@ GridError:
 
         Dim GridWidth As Long
         Dim ColWidth As Long
-        Dim UnitMaxWidth As Long
         Dim RowHt As Long
 
         GridWidth = GrdHarm.Width
-
-        UnitMaxWidth = 255
 
         RowHt = 18
         ColWidth = GridWidth / 10

@@ -602,7 +602,6 @@ Partial Friend Class DriveEntry
         End If
     End Sub
     Private Sub CB_UNIT_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CB_UNIT.SelectedIndexChanged
-        Dim LRPercentZ As Double
         Dim SelectedUnit As UNITS
 
         bUnitChanged = True
@@ -618,8 +617,6 @@ Partial Friend Class DriveEntry
         If SelectedUnit = PresentUnit Then
             Exit Sub
         End If
-        LRPercentZ = VB.Val(E_BrakeHP.Text) / VB.Val(CB_HP.Text)
-
 
         OutputDebugInfo("Before changing Unit")
 

@@ -338,7 +338,6 @@ Err_:
         Dim tmpsin, Copt As Double
         Dim i, j, iappend, idx As Integer
         Dim ovAng, A As Cmath.Complex
-        Dim iharmscale As Double
 
         VWaveForm.Initialize()
         VWaveForm(0).Initialize()
@@ -362,7 +361,6 @@ Err_:
 
         iappend = 6
         j = -1
-        iharmscale = 1
         ' With the bound of 2 only harmonic 1 enters the waveform: j takes -1 (skipped), then 1,
         ' then jumps to 5 and the loop ends.
         Do While j <= 2
@@ -382,7 +380,6 @@ Err_:
                 End If
                 j += 2
             Next i
-            iharmscale = -iharmscale
             j += iappend - 4 '  Skip by iappend -4
         Loop
 

@@ -17,8 +17,6 @@ Module Invert
         '
         Const iuse As Integer = 1
         '
-        Dim Order As Integer
-        Order = Norder
         'Error normally 0
         Error_Renamed = 0
         'Initially index all variables to 0

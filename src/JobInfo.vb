@@ -181,8 +181,6 @@ Friend Class JobInfo
         MI_CONTENTS_Click(eventSender, eventArgs)
     End Sub
     Public Sub MI_CONTENTS_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MI_CONTENTS.Click
-        Dim myHelp As String
-        myHelp = Nothing
         ' Opens the help file at its table of contents. mnuHelpForm_Click opens the same file at
         ' the keyword index entry for this form.
         Help.ShowHelp(Me, GFV.GetHelpFile("HarmCalc.chm"), HelpNavigator.TableOfContents)
